@@ -65,6 +65,22 @@ Partial Public Class Factory
         End If
     End Sub
     ''' <summary>
+    ''' Reads the version file at My.Settings.UpdateUrl: its first line is the newest version, its
+    ''' second the download address. It runs on its own thread, so a failed read ends quietly.
+    ''' </summary>
+    Public Sub CheckForUpdates()
+        If My.Settings.UpdateUrl = String.Empty Then Exit Sub
+        Try
+            Dim lines As String() = New Net.WebClient().DownloadString(My.Settings.UpdateUrl).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
+            If New Version(lines(0).Trim) > My.Application.Info.Version Then
+                If MessageBox.Show("Version " & lines(0).Trim & " of Boot Animation Factory is available. Do you want to open its download address?", "Boot Animation Factory", MessageBoxButtons.YesNo, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
+                    Process.Start(lines(1).Trim)
+                End If
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+    ''' <summary>
     ''' The three files are parallel lists: line i of each forms one row (animation, sound, phone).
     ''' The animation file sets the row count, so the other two must have at least as many lines, or
     ''' ElementAt throws.

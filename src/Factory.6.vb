@@ -340,11 +340,21 @@ Partial Public Class Factory
 
         Select Case ofd.ShowDialog(Me)
             Case Windows.Forms.DialogResult.OK
+                ChooseAnimationToFlash(ofd.FileName)
+        End Select
+
+
+    End Sub
+
+    ''' <summary>
+    ''' Chooses the boot animation to flash, when it passes the desc.txt check.
+    ''' </summary>
+    Public Sub ChooseAnimationToFlash(ByVal fileName As String)
                 btnChooseToFlash.TextAlign = ContentAlignment.MiddleRight
                 ' An archive counts as a boot animation only if it has an entry named exactly
                 ' "desc.txt" at its root. The match is case-sensitive, and a desc.txt inside a
                 ' subfolder does not count.
-                Using z As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(ofd.FileName)
+                Using z As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(fileName)
                     Dim hasDesc As Boolean = False
                     For Each e1 As Ionic.Zip.ZipEntry In z.Entries
                         If e1.FileName = "desc.txt" Then hasDesc = True
@@ -365,15 +375,12 @@ Partial Public Class Factory
 
                 FlashAnimation = True
                 SetEnabled(True, Me.cboFolder, Me.cboName, Me.chbWaitForDevice, Me.chbReboot, Me.btnFlash)
-                bootAnimToBeFlashed = ofd.FileName
+                bootAnimToBeFlashed = fileName
 
                 ' This needs both combos to hold at least one item. It selects the first entry as
                 ' the default target.
                 cboFolder.SelectedItem = cboFolder.Items(0)
                 cboName.SelectedItem = cboName.Items(0)
-        End Select
-
-
     End Sub
 
 #End Region

@@ -1,0 +1,96 @@
+Imports System.Threading
+Imports System.Runtime.ExceptionServices
+
+''' <summary>
+''' Runs test code on one UI thread with a message loop: the thread on which the program's main
+''' form (My.Forms' default Factory) lives. Message boxes shown meanwhile are answered with the
+''' button named in Answer, and their texts are kept in Messages.
+''' </summary>
+Public Module Ui
+    Private invoker As Control
+    Private ReadOnly startLock As New Object
+    Public ReadOnly Messages As New List(Of String)
+    Public Answer As String = "OK"
+    ''' <summary>
+    ''' Called with each other form that opens while a test runs (a dialog), on the UI thread.
+    ''' </summary>
+    Public OnDialog As Action(Of Form)
+
+    Private Sub Start()
+        SyncLock startLock
+            If invoker IsNot Nothing Then Return
+            Factory.AppDataPath = Path.Combine(Path.GetTempPath(), "baf-tests-" & Guid.NewGuid().ToString("N"))
+            Dim ready As New ManualResetEvent(False)
+            Dim uiThread As New Thread(
+                Sub()
+                    invoker = New Control()
+                    invoker.CreateControl()
+                    Dim handle As IntPtr = invoker.Handle
+                    Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+                    AddHandler timer.Tick, AddressOf AnswerDialogs
+                    timer.Start()
+                    ready.Set()
+                    Application.Run()
+                End Sub)
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.IsBackground = True
+            uiThread.Start()
+            ready.WaitOne()
+        End SyncLock
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action on the UI thread and rethrows what it throws.
+    ''' </summary>
+    Public Sub Run(ByVal action As Action)
+        Start()
+        Dim failure As Exception = Nothing
+        invoker.Invoke(New MethodInvoker(
+            Sub()
+                Try
+                    action()
+                Catch ex As Exception
+                    failure = ex
+                End Try
+            End Sub))
+        If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>
+    ''' The program's main form, created as My.MyApplication creates it, shown and loaded.
+    ''' </summary>
+    Public ReadOnly Property Main As Factory
+        Get
+            Dim form As Factory = Global.Boot_Animation_Factory.My.MyProject.Forms.Factory
+            If Not form.Visible Then form.Show()
+            Return form
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Lets the UI thread handle what is waiting (invokes from workers, timers) until done says
+    ''' so, or the time is up.
+    ''' </summary>
+    Public Function WaitFor(ByVal done As Func(Of Boolean), Optional ByVal seconds As Integer = 20) As Boolean
+        Dim until As Date = Date.Now.AddSeconds(seconds)
+        While Not done() AndAlso Date.Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        Return done()
+    End Function
+
+    Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
+        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If form.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(form.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form)))
+                Dim buttons As Button() = CType(form.GetType().GetField("buttons", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), Button())
+                buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = Answer).PerformClick()
+            ElseIf form.Modal AndAlso OnDialog IsNot Nothing Then
+                Dim handler As Action(Of Form) = OnDialog
+                OnDialog = Nothing
+                handler(form)
+            End If
+        Next
+    End Sub
+End Module
