@@ -315,7 +315,7 @@ Partial Public Class Factory
         Next
     End Sub
 
-    Private Sub btnChooseBootSound_Click(sender As Object, e As EventArgs) Handles btnChooseBootSound.Click
+    Private Sub btnChooseBootSound_Click(sender As Object, e As EventArgs) Handles btnChooseBootSound.Click, btnChooseBootSound_Folder.Click
 
         Dim dialog As New OpenFileDialog
         With dialog

@@ -172,7 +172,7 @@ Partial Public Class Factory
             Next
             numbersAsString &= frameNumber
             UpdateStatus("Exporting frame " & frameNumber & "...")
-            frame.Save(bootAnimationDir + "\part0\frame_1" & numbersAsString & ".png", Imaging.ImageFormat.Png)
+            frame.Save(IO.Path.Combine(bootAnimationDir, "part0", "frame_1" & numbersAsString & ".png"), Imaging.ImageFormat.Png)
 
         Next
 
@@ -459,8 +459,8 @@ Partial Public Class Factory
             ' part folder, so all part folders must be siblings. Each listed folder's frames are
             ' added once; loopNumber and loopDelay play no part in the GIF.
             Dim parentDir As String = New DirectoryInfo(lstFolders(0)).Parent.FullName & "\" & loopObject.folderName
-            For Each image In FileIO.FileSystem.GetFiles(parentDir, FileIO.SearchOption.SearchTopLevelOnly, "*.png", "*.jpg", "*.PNG", _
-                                                         "*.JPG", "*.jpeg", "*.JPEG")
+            For Each image In Images.InOrder(FileIO.FileSystem.GetFiles(parentDir, FileIO.SearchOption.SearchTopLevelOnly, "*.png", "*.jpg", "*.PNG", _
+                                                         "*.JPG", "*.jpeg", "*.JPEG"))
                 UpdateStatus("Adding '" & New FileInfo(image).Name & "' to animation...")
                 encoder.AddFrame(ImageLoader.FromFileNoLock(image))
             Next
@@ -484,6 +484,23 @@ Partial Public Class Factory
             End If
             StatusForm.Close()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' A flip or rotate check box enables its mode box while it is checked; the mode box then
+    ''' shows its first mode when none is selected.
+    ''' </summary>
+    Private Sub EnableModeBox(ByVal check As CheckBox, ByVal modeBox As ComboBox)
+        modeBox.Enabled = check.Checked
+        If check.Checked AndAlso modeBox.SelectedIndex = -1 Then modeBox.SelectedIndex = 0
+    End Sub
+
+    Private Sub chbFlipAnimation_CheckedChanged(sender As Object, e As EventArgs) Handles chbFlipAnimation.CheckedChanged
+        EnableModeBox(chbFlipAnimation, cboFlipMode)
+    End Sub
+
+    Private Sub chbRotateAnimation_CheckedChanged(sender As Object, e As EventArgs) Handles chbRotateAnimation.CheckedChanged
+        EnableModeBox(chbRotateAnimation, cboRotateMode)
     End Sub
 
     Private Sub chbBootSound_Folder_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chbBootSound_Folder.CheckedChanged

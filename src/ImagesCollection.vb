@@ -2,8 +2,28 @@
 ''' The frames of one part folder: f holds the frame paths and Folder the folder's name.
 ''' </summary>
 Public Class Images
-    Public f As String()
+    Private frames As String()
     Public Folder As String
+
+    ''' <summary>
+    ''' The frame paths, each once and in name order, the order in which the phone plays them.
+    ''' </summary>
+    Public Property f As String()
+        Get
+            Return frames
+        End Get
+        Set(ByVal value As String())
+            frames = InOrder(value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Frame paths each once, sorted by name: a listing by several patterns may give a file twice
+    ''' (under Mono's case-insensitive matching "*.png" and "*.PNG" both find it) and in any order.
+    ''' </summary>
+    Public Shared Function InOrder(ByVal paths As IEnumerable(Of String)) As String()
+        Return paths.Distinct().OrderBy(Function(name) name, StringComparer.Ordinal).ToArray()
+    End Function
 
     Public ReadOnly Property Image As String()
         Get

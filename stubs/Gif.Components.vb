@@ -1,5 +1,6 @@
 ' Stand-in for the Gif.Components library (a GIF encoder and decoder, not on NuGet): the members the
-' program calls. Frames are decoded with System.Drawing; GIFs are written with SixLabors.ImageSharp.
+' program calls. GIFs are read and written with SixLabors.ImageSharp; frames are handed over as
+' System.Drawing bitmaps.
 Imports System.Drawing.Imaging
 Imports SixLabors.ImageSharp.PixelFormats
 Imports SixLabors.ImageSharp.Formats.Gif
@@ -10,14 +11,18 @@ Namespace Gif.Components
         Private ReadOnly frames As New List(Of System.Drawing.Image)
 
         ''' <summary>
-        ''' Reads every frame of the GIF file; returns 0 when it was read.
+        ''' Reads every frame of the GIF file, each as the whole picture at that moment; returns 0
+        ''' when it was read.
         ''' </summary>
         Public Function Read(ByVal name As String) As Integer
             frames.Clear()
-            Using gif As System.Drawing.Image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(name)))
-                For index As Integer = 0 To gif.GetFrameCount(FrameDimension.Time) - 1
-                    gif.SelectActiveFrame(FrameDimension.Time, index)
-                    frames.Add(New Bitmap(gif))
+            Using gif As SixLabors.ImageSharp.Image(Of Rgba32) = SixLabors.ImageSharp.Image.Load(Of Rgba32)(name)
+                For index As Integer = 0 To gif.Frames.Count - 1
+                    Using frame As SixLabors.ImageSharp.Image(Of Rgba32) = gif.Frames.CloneFrame(index), png As New MemoryStream
+                        SixLabors.ImageSharp.ImageExtensions.SaveAsPng(frame, png)
+                        png.Position = 0
+                        frames.Add(New Bitmap(png))
+                    End Using
                 Next
             End Using
             Return 0

@@ -10,6 +10,7 @@ Friend Class StartProbe
     End Function
 End Class
 
+<Collection("UI")>
 Public Class StartTests
     <Fact>
     Public Sub TheStartCreatesShowsAndLoadsFactory()

@@ -4,17 +4,18 @@ Imports System.Runtime.ExceptionServices
 ''' <summary>
 ''' Runs test code on one UI thread with a message loop: the thread on which the program's main
 ''' form (My.Forms' default Factory) lives. Message boxes shown meanwhile are answered with the
-''' button named in Answer, and their texts are kept in Messages.
+''' button named in MessageAnswer, and their texts are kept in Messages.
 ''' </summary>
 Public Module Ui
     Private invoker As Control
     Private ReadOnly startLock As New Object
     Public ReadOnly Messages As New List(Of String)
-    Public Answer As String = "OK"
+    Public MessageAnswer As String = "OK"
     ''' <summary>
-    ''' Called with each other form that opens while a test runs (a dialog), on the UI thread.
+    ''' Each other modal form that opens (a dialog) is handed to the next of these, on the UI thread.
     ''' </summary>
-    Public OnDialog As Action(Of Form)
+    Public ReadOnly Dialogs As New Queue(Of Action(Of Form))
+    Private ReadOnly handled As New HashSet(Of Form)
 
     Private Sub Start()
         SyncLock startLock
@@ -44,6 +45,7 @@ Public Module Ui
     ''' </summary>
     Public Sub Run(ByVal action As Action)
         Start()
+        Dialogs.Clear()
         Dim failure As Exception = Nothing
         invoker.Invoke(New MethodInvoker(
             Sub()
@@ -80,16 +82,46 @@ Public Module Ui
         Return done()
     End Function
 
+    ''' <summary>
+    ''' Answers the next file or folder dialog with this path and OK.
+    ''' </summary>
+    Public Sub Choose(ByVal path As String)
+        Dialogs.Enqueue(
+            Sub(form)
+                Dim dialog As Object = Field(form, "owner")
+                If TypeOf dialog Is FolderBrowserDialog Then
+                    CType(dialog, FolderBrowserDialog).SelectedPath = path
+                    form.DialogResult = DialogResult.OK
+                Else
+                    CType(Field(dialog, "fileNameComboBox"), ComboBox).Text = path
+                    CType(Field(dialog, "openSaveButton"), Button).PerformClick()
+                End If
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Hands the next dialog, which must be a T, to the action.
+    ''' </summary>
+    Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
+        Dialogs.Enqueue(Sub(form) action(CType(form, T)))
+    End Sub
+
+    Private Function Field(ByVal owner As Object, ByVal name As String) As Object
+        Dim type As Type = owner.GetType()
+        While type.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic) Is Nothing
+            type = type.BaseType
+        End While
+        Return type.GetField(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(owner)
+    End Function
+
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each form As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If form.GetType().Name = "MessageBoxForm" Then
-                Messages.Add(CStr(form.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form)))
-                Dim buttons As Button() = CType(form.GetType().GetField("buttons", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(form), Button())
-                buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = Answer).PerformClick()
-            ElseIf form.Modal AndAlso OnDialog IsNot Nothing Then
-                Dim handler As Action(Of Form) = OnDialog
-                OnDialog = Nothing
-                handler(form)
+                Messages.Add(CStr(Field(form, "msgbox_text")))
+                Dim buttons As Button() = CType(Field(form, "buttons"), Button())
+                buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = MessageAnswer).PerformClick()
+            ElseIf form.Modal AndAlso Not TypeOf form Is StatusForm AndAlso Dialogs.Count > 0 AndAlso handled.Add(form) Then
+                Dialogs.Dequeue()(form)
             End If
         Next
     End Sub
