@@ -458,6 +458,40 @@ Partial Public Class Factory
 
     End Sub
 
+    ''' <summary>
+    ''' Exports the chosen boot animation as an animated GIF: the parts that its desc.txt lists, in
+    ''' that order, at its speed.
+    ''' </summary>
+    Private Sub btnExportAsGIF_Click(sender As Object, e As EventArgs) Handles btnExportAsGIF.Click
+        Dim sfd As New SaveFileDialog
+        With sfd
+            .Filter = "GIF animation(*.gif)|*.gif"
+            .Title = "Export as GIF animation"
+        End With
+        If sfd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            If UnzipAnimation(strFileName) = False Then Exit Sub
+            Dim tempDir As String = AppDataPath & "\Boot Animation Factory\Temp"
+            Dim desc As String() = FileIO.FileSystem.ReadAllText(tempDir & "\desc.txt").Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+            Dim speed As Integer = CInt(desc(0).Split(New Char() {" "c, vbTab}, StringSplitOptions.RemoveEmptyEntries).Last)
+            Dim partFolders As New List(Of String)
+            For Each line As String In desc.Where(Function(l) l.StartsWith("p"))
+                partFolders.Add(tempDir & "\" & line.Split(New Char() {" "c, vbTab}, StringSplitOptions.RemoveEmptyEntries)(3))
+            Next
+            Dim th As New Threading.Thread(Sub() ExportGif(sfd.FileName, speed, partFolders))
+            th.Start()
+            StatusForm.Text = "Exporting boot animation as GIF animation"
+            StatusForm.ShowDialog(Me)
+        End If
+    End Sub
+
+    Private Sub chbFlipAnimation_pre_CheckedChanged(sender As Object, e As EventArgs) Handles chbFlipAnimation_pre.CheckedChanged
+        EnableModeBox(chbFlipAnimation_pre, cboFlipMode_pre)
+    End Sub
+
+    Private Sub chbRotateAnimation_pre_CheckedChanged(sender As Object, e As EventArgs) Handles chbRotateAnimation_pre.CheckedChanged
+        EnableModeBox(chbRotateAnimation_pre, cboRotateMode_pre)
+    End Sub
+
     Private Sub btnCreateNew_Click(sender As Object, e As EventArgs) Handles btnCreateNew.Click
 
         Dim mDialog As New CreatorSourceDialog

@@ -446,19 +446,31 @@ Partial Public Class Factory
     End Sub
 
     Public Sub ExportGif(ByVal gifFileName As String)
+        Dim partFolders As New List(Of String)
+        For Each loopObject In lstLoopCollection
+            ' Each loop's folder is looked up beside lstFolders(0), in the parent of the first
+            ' part folder, so all part folders must be siblings. Each listed folder's frames are
+            ' added once; loopNumber and loopDelay play no part in the GIF.
+            Dim parentDir As String = New DirectoryInfo(lstFolders(0)).Parent.FullName & "\" & loopObject.folderName
+            partFolders.Add(parentDir)
+        Next
+        ExportGif(gifFileName, BaseProperties.speed, partFolders)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the frames of the part folders, in the order given, as an animated GIF at this
+    ''' speed, then raises GifExported.
+    ''' </summary>
+    Public Sub ExportGif(ByVal gifFileName As String, ByVal speed As Integer, ByVal partFolders As List(Of String))
         ' SetFrameRate is called after SetDelay, so the base speed decides the time between
         ' frames, e.g. 30 gives about 33 ms. SetRepeat(0) makes the GIF loop forever.
         Dim encoder As New AnimatedGifEncoder
         encoder.Start(gifFileName)
         encoder.SetDelay(0)
         encoder.SetRepeat(0)
-        encoder.SetFrameRate(BaseProperties.speed)
+        encoder.SetFrameRate(speed)
 
-        For Each loopObject In lstLoopCollection
-            ' Each loop's folder is looked up beside lstFolders(0), in the parent of the first
-            ' part folder, so all part folders must be siblings. Each listed folder's frames are
-            ' added once; loopNumber and loopDelay play no part in the GIF.
-            Dim parentDir As String = New DirectoryInfo(lstFolders(0)).Parent.FullName & "\" & loopObject.folderName
+        For Each parentDir In partFolders
             For Each image In Images.InOrder(FileIO.FileSystem.GetFiles(parentDir, FileIO.SearchOption.SearchTopLevelOnly, "*.png", "*.jpg", "*.PNG", _
                                                          "*.JPG", "*.jpeg", "*.JPEG"))
                 UpdateStatus("Adding '" & New FileInfo(image).Name & "' to animation...")
