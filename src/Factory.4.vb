@@ -363,6 +363,17 @@ Partial Public Class Factory
     End Function
 
     Public Sub btnPreviewZip_Click(sender As Object, e As EventArgs) Handles btnPreviewZip.Click
+        PreviewTemp(chbRepeat.Checked, numSpeed.Value, chbUseDescSize.Checked, chbFlipAnimation_pre, cboFlipMode_pre, _
+                    chbRotateAnimation_pre, cboRotateMode_pre, chbBootSound.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' Previews the boot animation unpacked in Temp with these options; the preview tab and the
+    ''' phone tab each give their own.
+    ''' </summary>
+    Private Sub PreviewTemp(ByVal repeat As Boolean, ByVal speed As Decimal, ByVal useDescSize As Boolean, _
+                            ByVal flip As CheckBox, ByVal flipMode As ComboBox, ByVal rotate As CheckBox, _
+                            ByVal rotateMode As ComboBox, ByVal playSound As Boolean)
 
         ' Relies on Temp still holding the last archive extracted by btnChooseZip or
         ' UnzipAnimation. Both of those empty it first, so frames from an earlier archive are
@@ -398,7 +409,7 @@ Partial Public Class Factory
 
         previewer.ShowImage.Enabled = True
 
-        If chbRepeat.Checked Then
+        If repeat Then
             previewer.autoPlay = True
         Else
             previewer.autoPlay = False
@@ -406,21 +417,21 @@ Partial Public Class Factory
 
         ' Zero leaves CustomSpeed untouched. Convert.ToInt32 rounds a fractional decimal to the
         ' nearest integer, with halves going to the even value.
-        If numSpeed.Value <> 0 Then
+        If speed <> 0 Then
             previewer.CustomSpeed = True
-            previewer.strSpeed = Convert.ToInt32(numSpeed.Value)
+            previewer.strSpeed = Convert.ToInt32(speed)
         End If
 
-        If chbUseDescSize.Checked Then
+        If useDescSize Then
             previewer.CustomSize = True
         End If
 
-        If chbFlipAnimation_pre.Checked Then
+        If flip.Checked Then
             previewer.FlipImages = True
             ' A selection that matches none of these strings leaves FlipMode at whatever the
             ' previewer already holds while FlipImages is still set. The same applies to
             ' RotateMode below.
-            Select Case cboFlipMode_pre.SelectedItem
+            Select Case flipMode.SelectedItem
                 Case "Flip horizontal"
                     previewer.FlipMode = RotateFlipType.RotateNoneFlipX
                 Case "Flip vertical"
@@ -430,9 +441,9 @@ Partial Public Class Factory
             End Select
         End If
 
-        If chbRotateAnimation_pre.Checked Then
+        If rotate.Checked Then
             previewer.RotateImages = True
-            Select Case cboRotateMode_pre.SelectedItem
+            Select Case rotateMode.SelectedItem
                 Case "Rotate 90 degrees CW"
                     previewer.RotateMode = RotateFlipType.Rotate90FlipNone
                 Case "Rotate 90 degrees CCW"
@@ -448,7 +459,7 @@ Partial Public Class Factory
 
         ' Uses And rather than AndAlso, so both sides are always evaluated. A bootSound of Nothing
         ' compares equal to String.Empty in VB, so an unset sound is skipped.
-        If chbBootSound.Checked = True And bootSound <> String.Empty Then
+        If playSound = True And bootSound <> String.Empty Then
             ' Stopping first makes a sound that is already playing start again from the beginning.
             ' The sound starts only after the preview window is shown.
             Player.Ctlcontrols.stop()

@@ -324,7 +324,7 @@ Partial Public Class Factory
     End Sub
 
     Private Sub FlashToPhoneToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _
-        Handles FlashToPhoneToolStripMenuItem.Click
+        Handles FlashToPhoneToolStripMenuItem.Click, btnFlashToPhone_Main.Click
 
         Me.tbcTabs.SelectTab(Me.tpgFlashToPhone)
     End Sub
@@ -381,6 +381,29 @@ Partial Public Class Factory
                 ' the default target.
                 cboFolder.SelectedItem = cboFolder.Items(0)
                 cboName.SelectedItem = cboName.Items(0)
+    End Sub
+
+    ''' <summary>
+    ''' Chooses the boot sound to flash, as btnChooseToFlash chooses the boot animation.
+    ''' </summary>
+    Private Sub btnChooseSoundToFlash_Click(sender As System.Object, e As System.EventArgs) _
+        Handles btnChooseSoundToFlash.Click
+
+        Dim ofd As New OpenFileDialog
+        With ofd
+            .Filter = "MP3 files (*.mp3)|*.mp3|Windows Media Audio files (*.wma)|*.wma|Waveform Audio files (*.wav)|*.wav"
+            .Title = "Choose boot sound"
+        End With
+
+        If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            btnChooseSoundToFlash.TextAlign = ContentAlignment.MiddleRight
+            btnChooseSoundToFlash.Image = My.Resources.tick
+            FlashSound = True
+            bootSoundToBeFlashed = ofd.FileName
+            SetEnabled(True, Me.cboSoundFolder, Me.cboSoundName, Me.chbWaitForDevice, Me.chbReboot, Me.btnFlash)
+            cboSoundFolder.SelectedItem = cboSoundFolder.Items(0)
+            cboSoundName.SelectedItem = cboSoundName.Items(0)
+        End If
     End Sub
 
 #End Region
@@ -593,6 +616,27 @@ Partial Public Class Factory
             android.Dispose()
             RaiseEvent GetFinished(False)
         End Try
+    End Sub
+
+    Private Sub chbGetSound_CheckedChanged(sender As Object, e As EventArgs) Handles chbGetSound.CheckedChanged
+        SetEnabled(chbGetSound.Checked, cboSoundFolder_P, cboSoundName_P)
+    End Sub
+
+    Private Sub chbFlipAnimation_prePhone_CheckedChanged(sender As Object, e As EventArgs) Handles chbFlipAnimation_prePhone.CheckedChanged
+        EnableModeBox(chbFlipAnimation_prePhone, cboFlipMode_prePhone)
+    End Sub
+
+    Private Sub chbRotateAnimation_prePhone_CheckedChanged(sender As Object, e As EventArgs) Handles chbRotateAnimation_prePhone.CheckedChanged
+        EnableModeBox(chbRotateAnimation_prePhone, cboRotateMode_prePhone)
+    End Sub
+
+    ''' <summary>
+    ''' Previews the boot animation pulled from the phone, with this tab's flip and rotate options
+    ''' and the pulled boot sound.
+    ''' </summary>
+    Private Sub btnPreviewFromPhone_Click(sender As Object, e As EventArgs) Handles btnPreviewFromPhone.Click
+        PreviewTemp(False, 0, False, chbFlipAnimation_prePhone, cboFlipMode_prePhone, chbRotateAnimation_prePhone, _
+                    cboRotateMode_prePhone, IsSoundGot)
     End Sub
 
     Public Sub GetAnimation_GetFinished(ByVal successful As Boolean) Handles Me.GetFinished
