@@ -230,9 +230,19 @@ Partial Public Class Factory
             .Title = "Choose boot animation"
             .Filter = "Android boot animations (*.zip)|*.zip"
         End With
-        Dim strPath As String
 
         If browse.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            LoadZip(browse.FileName)
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Loads the boot animation into the preview tab: unpacks it to Temp and, when it has a
+    ''' desc.txt, enables the preview options.
+    ''' </summary>
+    Public Sub LoadZip(ByVal fileName As String)
+        Dim strPath As String
 
             ' The temp folder is deleted and recreated on every choice, so a failed or invalid
             ' archive leaves nothing from a previous one behind.
@@ -243,7 +253,7 @@ Partial Public Class Factory
             FileIO.FileSystem.CreateDirectory(strPath)
 
             Try
-                Using zip1 As ZipFile = ZipFile.Read(browse.FileName)
+                Using zip1 As ZipFile = ZipFile.Read(fileName)
                     ExtractAllWithinFolder(zip1, strPath)
                 End Using
             Catch ex As Exception
@@ -260,7 +270,7 @@ Partial Public Class Factory
             If FileIO.FileSystem.FileExists(strPath + "\desc.txt") Then
                 btnChooseZip.TextAlign = ContentAlignment.MiddleRight
                 btnChooseZip.Image = My.Resources.tick
-                strFileName = browse.FileName
+                strFileName = fileName
                 SetEnabled(True, chbBootSound, _
                     chbNotRepeat, chbRepeat, chbUseDescSize, btnPreviewZip, _
                     numSpeed, picCommand_1, picCommand_2, picCommand_3, chbFlipAnimation_pre, _
@@ -278,8 +288,6 @@ Partial Public Class Factory
                         chbFlipAnimation_pre, chbRotateAnimation_pre, cboFlipMode_pre, _
                         cboRotateMode_pre, btnExportAsGIF)
             End If
-
-        End If
 
     End Sub
 

@@ -471,6 +471,58 @@ Partial Public Class Factory
         End If
     End Sub
 
+    ''' <summary>
+    ''' Sets the command set of the tab shown, and which of its commands are enabled.
+    ''' </summary>
+    Private Sub tbcTabs_Selected(sender As Object, e As TabControlEventArgs) Handles tbcTabs.Selected
+        If e.TabPage Is tpgPreview Then
+            tpgPreview_Enter()
+        ElseIf e.TabPage Is tpgCreate_Preview Then
+            tpgPreview_Enter()
+            currentCommands.functions = New CommandFunctions.CreatorFunctions
+            SetEnabled(savedBootAnimation <> String.Empty, picCommand_1, picCommand_2, picCommand_3)
+        ElseIf e.TabPage Is tpgFlashToPhone Then
+            ChangeCommands(New CommandFunctions.FlashFunctions, My.Resources.cross_32, "Stop flashing.", Nothing, Nothing, Nothing, Nothing)
+            picCommand_1.Enabled = wrkFlashToPhone.IsAlive
+        ElseIf e.TabPage Is tpgPreviewFromPhone Then
+            ChangeCommands(New CommandFunctions.PhoneFunctions, My.Resources.cross_32, "Stop getting the boot animation.", _
+                           My.Resources.save, "Save the boot animation from your phone.", My.Resources.save, "Save the boot sound from your phone.")
+            picCommand_1.Enabled = wrkGetAnimation.IsAlive
+            picCommand_2.Enabled = IsGetSuccessful
+            picCommand_3.Enabled = IsGetSuccessful And IsSoundGot
+        ElseIf e.TabPage Is tpgFavorites Then
+            ChangeCommands(New CommandFunctions.FavoritesFunctions, My.Resources.play_16, "Preview the favorite.", _
+                           My.Resources.text_small, "Rename the favorite.", My.Resources.cross_32, "Remove the favorite.")
+            lvwFavorites_SelectedIndexChanged(sender, e)
+        Else
+            ChangeCommands(New CommandFunctions, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing)
+        End If
+    End Sub
+
+    Private Sub ChangeCommands(ByVal functions As CommandFunctions, ByVal image1 As Image, ByVal toolTip1 As String, _
+                               ByVal image2 As Image, ByVal toolTip2 As String, ByVal image3 As Image, ByVal toolTip3 As String)
+        Dim commands As New Commands
+        commands.functions = functions
+        commands.Command_1_Image = image1
+        commands.Command_1_ToolTip = toolTip1
+        commands.Command_2_Image = image2
+        commands.Command_2_ToolTip = toolTip2
+        commands.Command_3_Image = image3
+        commands.Command_3_ToolTip = toolTip3
+        currentCommands = commands
+        RaiseEvent CommandsChanged()
+        SetEnabled(False, picCommand_1, picCommand_2, picCommand_3)
+    End Sub
+
+    ''' <summary>
+    ''' The favorites commands act on the selected row.
+    ''' </summary>
+    Private Sub lvwFavorites_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lvwFavorites.SelectedIndexChanged
+        If tbcTabs.SelectedTab Is tpgFavorites Then
+            SetEnabled(lvwFavorites.SelectedItems.Count > 0, picCommand_1, picCommand_2, picCommand_3)
+        End If
+    End Sub
+
 #End Region
 
     Private Sub ViewFavoritesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _

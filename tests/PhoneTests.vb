@@ -3,12 +3,12 @@
 ''' </summary>
 <Collection("UI")>
 Public Class PhoneTests
-    Private Shared ReadOnly Desc As String() = {"40 30 20", "p 1 0 part0"}
+    Friend Shared ReadOnly Desc As String() = {"40 30 20", "p 1 0 part0"}
 
     ''' <summary>
     ''' A fresh ANDROID_DEVICES folder, holding one online phone when a serial is given.
     ''' </summary>
-    Private Shared Function NewPhones(Optional ByVal serial As String = Nothing) As String
+    Friend Shared Function NewPhones(Optional ByVal serial As String = Nothing) As String
         Dim phones As String = TestData.NewFolder()
         Environment.SetEnvironmentVariable("ANDROID_DEVICES", phones)
         If serial IsNot Nothing Then Directory.CreateDirectory(Path.Combine(phones, serial))
@@ -130,7 +130,7 @@ Public Class PhoneTests
     ''' <summary>
     ''' Main page "Preview a boot animation", "Device", then where the animation and sound are.
     ''' </summary>
-    Private Shared Function GetFromPhone(ByVal bootName As String) As Factory
+    Friend Shared Function GetFromPhone(ByVal bootName As String) As Factory
         Dim main As Factory = Ui.Main
         main.tbcTabs.SelectTab(main.tpgMain)
         Ui.Answer(Of PreviewOptionDialog)(

@@ -121,7 +121,9 @@ Public Module Ui
                 Dim buttons As Button() = CType(Field(form, "buttons"), Button())
                 buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = MessageAnswer).PerformClick()
             ElseIf form.Modal AndAlso Not TypeOf form Is StatusForm AndAlso Dialogs.Count > 0 AndAlso handled.Add(form) Then
-                Dialogs.Dequeue()(form)
+                Dim handler As Action(Of Form) = Dialogs.Dequeue()
+                Dim dialog As Form = form
+                invoker.BeginInvoke(New MethodInvoker(Sub() handler(dialog)))
             End If
         Next
     End Sub
