@@ -112,6 +112,50 @@ Partial Public Class Factory
         btnCreateNew_Click(sender, e)
     End Sub
 
+    Private Sub picMain_Click(sender As System.Object, e As System.EventArgs) Handles picMain.Click
+        Me.tbcTabs.SelectTab(Me.tpgMain)
+    End Sub
+
+    Private Sub SettingsToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _
+        Handles SettingsToolStripMenuItem.Click
+
+        Dim settingsDialog As New Settings
+        settingsDialog.ShowDialog(Me)
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _
+        Handles AboutToolStripMenuItem.Click
+
+        MessageBox.Show(My.Application.Info.ProductName & " " & My.Application.Info.Version.ToString, "About", _
+                        MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+    End Sub
+
+    ''' <summary>
+    ''' Opens the forum's search for the program's name in the default browser.
+    ''' </summary>
+    Private Sub ReadTheThreadOnXDADevelopersForumToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _
+        Handles ReadTheThreadOnXDADevelopersForumToolStripMenuItem.Click
+
+        Process.Start("https://xdaforums.com/search/?q=" & Uri.EscapeDataString(My.Application.Info.ProductName))
+    End Sub
+
+    ''' <summary>
+    ''' Shows changelog.txt, which ships beside the program.
+    ''' </summary>
+    Private Sub ViewChangelogToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _
+        Handles ViewChangelogToolStripMenuItem.Click
+
+        MessageBox.Show(FileIO.FileSystem.ReadAllText(Path.Combine(My.Application.Info.DirectoryPath, "changelog.txt")), "Changelog", _
+                        MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+    End Sub
+
+    ''' <summary>
+    ''' The theme saved in Settings is applied once the window is shown.
+    ''' </summary>
+    Private Sub Factory_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
+        ChangeTheme()
+    End Sub
+
 #Region "PIC MENU"
 
     Private Sub picMenu_Click(sender As System.Object, e As System.EventArgs) Handles picMenu.Click
@@ -526,7 +570,7 @@ Partial Public Class Factory
 #End Region
 
     Private Sub ViewFavoritesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) _
-        Handles ViewFavoritesToolStripMenuItem.Click
+        Handles ViewFavoritesToolStripMenuItem.Click, btnViewFavorites.Click
 
         Me.tbcTabs.SelectTab(Me.tpgFavorites)
     End Sub

@@ -16,6 +16,7 @@ Public Module Ui
     ''' </summary>
     Public ReadOnly Dialogs As New Queue(Of Action(Of Form))
     Private ReadOnly handled As New HashSet(Of Form)
+    Private handlerFailure As Exception
 
     Private Sub Start()
         SyncLock startLock
@@ -55,6 +56,8 @@ Public Module Ui
                     failure = ex
                 End Try
             End Sub))
+        If handlerFailure IsNot Nothing Then failure = handlerFailure
+        handlerFailure = Nothing
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -123,7 +126,15 @@ Public Module Ui
             ElseIf form.Modal AndAlso Not TypeOf form Is StatusForm AndAlso Dialogs.Count > 0 AndAlso handled.Add(form) Then
                 Dim handler As Action(Of Form) = Dialogs.Dequeue()
                 Dim dialog As Form = form
-                invoker.BeginInvoke(New MethodInvoker(Sub() handler(dialog)))
+                invoker.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        Try
+                            handler(dialog)
+                        Catch ex As Exception
+                            handlerFailure = ex
+                            dialog.Close()
+                        End Try
+                    End Sub))
             End If
         Next
     End Sub
