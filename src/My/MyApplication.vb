@@ -25,6 +25,8 @@ Namespace My
                 e.ExitApplication = False
             Else
                 e.ExitApplication = True
+                ' Mono's Visual Basic runtime goes on after ExitApplication, so the program is ended here.
+                End
             End If
         End Sub
 
