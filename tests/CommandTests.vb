@@ -4,14 +4,6 @@
 <Collection("UI")>
 Public Class CommandTests
 
-    ''' <summary>
-    ''' Clicks the control as the user does, through its Click handlers.
-    ''' </summary>
-    Private Shared Sub Click(ByVal control As Control)
-        Assert.True(control.Enabled)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
-    End Sub
-
     Private Shared Function Enabled(ByVal main As Factory) As Boolean()
         Return {main.picCommand_1.Enabled, main.picCommand_2.Enabled, main.picCommand_3.Enabled}
     End Function
@@ -74,7 +66,7 @@ Public Class CommandTests
                 Assert.Equal({True, True, True}, Enabled(main))
                 My.Settings.PromptFavName = False
                 Try
-                    Click(main.picCommand_1)
+                    Ui.Click(main.picCommand_1)
                 Finally
                     My.Settings.PromptFavName = True
                 End Try
@@ -88,10 +80,10 @@ Public Class CommandTests
                         dialog.txtValue.Text = "Mine"
                         dialog.OK_Button.PerformClick()
                     End Sub)
-                Click(main.picCommand_1)
+                Ui.Click(main.picCommand_1)
                 Assert.Equal({"Please enter some text first."}, Ui.Messages)
                 Ui.Answer(Of RenameDialog)(Sub(dialog) dialog.Cancel_Button.PerformClick())
-                Click(main.picCommand_1)
+                Ui.Click(main.picCommand_1)
                 Assert.Equal({"bootanimation.zip|" & zipPath, "Mine|" & zipPath}, Rows(main))
 
                 main.tbcTabs.SelectTab(main.tpgMain)
@@ -109,7 +101,7 @@ Public Class CommandTests
                         dialog.txtValue.Text = "Created"
                         dialog.OK_Button.PerformClick()
                     End Sub)
-                Click(main.picCommand_1)
+                Ui.Click(main.picCommand_1)
 
                 main.ViewFavoritesToolStripMenuItem.PerformClick()
                 Assert.Same(main.tpgFavorites, main.tbcTabs.SelectedTab)
@@ -150,7 +142,7 @@ Public Class CommandTests
                 main.tbcTabs.SelectTab(main.tpgFavorites)
                 main.lvwFavorites.Items(1).Selected = True
 
-                Click(main.picCommand_1)
+                Ui.Click(main.picCommand_1)
                 Assert.Same(main.tpgPreview, main.tbcTabs.SelectedTab)
                 Assert.Equal(zipPath, main.strFileName)
                 Assert.True(main.btnPreviewZip.Enabled)
@@ -161,13 +153,13 @@ Public Class CommandTests
                         dialog.txtValue.Text = "Renamed"
                         dialog.OK_Button.PerformClick()
                     End Sub)
-                Click(main.picCommand_2)
+                Ui.Click(main.picCommand_2)
                 Assert.Equal("Renamed", main.lvwFavorites.Items(1).Text)
 
                 Ui.MessageAnswer = "No"
                 Ui.Messages.Clear()
                 Try
-                    Click(main.picCommand_3)
+                    Ui.Click(main.picCommand_3)
                 Finally
                     Ui.MessageAnswer = "OK"
                 End Try
@@ -175,7 +167,7 @@ Public Class CommandTests
                 Assert.Equal(2, main.lvwFavorites.Items.Count)
                 Ui.MessageAnswer = "Yes"
                 Try
-                    Click(main.picCommand_3)
+                    Ui.Click(main.picCommand_3)
                 Finally
                     Ui.MessageAnswer = "OK"
                 End Try
@@ -185,7 +177,7 @@ Public Class CommandTests
                 Ui.Messages.Clear()
                 My.Settings.PromptFavRemoval = False
                 Try
-                    Click(main.picCommand_3)
+                    Ui.Click(main.picCommand_3)
                 Finally
                     My.Settings.PromptFavRemoval = True
                 End Try
@@ -201,13 +193,13 @@ Public Class CommandTests
                 Dim zipPath As String = TestData.MakeZip(PhoneTests.Desc, 2)
                 Dim main As Factory = ShowPreviewTab(zipPath)
                 main.bootAnimToBeFlashed = String.Empty
-                Click(main.picCommand_2)
+                Ui.Click(main.picCommand_2)
                 Assert.Same(main.tpgFlashToPhone, main.tbcTabs.SelectedTab)
                 Assert.Equal(zipPath, main.bootAnimToBeFlashed)
                 Assert.True(main.FlashAnimation AndAlso main.btnFlash.Enabled)
 
                 main.tbcTabs.SelectTab(main.tpgPreview)
-                Click(main.picCommand_3)
+                Ui.Click(main.picCommand_3)
                 Dim explorer As BootAnimationExplorer = Application.OpenForms.OfType(Of BootAnimationExplorer)().Last()
                 Assert.Equal(2, explorer.trvRoot.Nodes.Cast(Of TreeNode)().First(Function(node) node.Text = "part0").Nodes.Count)
                 explorer.Close()
@@ -215,10 +207,10 @@ Public Class CommandTests
                 Dim saved As String = TestData.MakeZip(PhoneTests.Desc, 3)
                 main.savedBootAnimation = saved
                 main.tbcTabs.SelectTab(main.tpgCreate_Preview)
-                Click(main.picCommand_2)
+                Ui.Click(main.picCommand_2)
                 Assert.Equal(saved, main.bootAnimToBeFlashed)
                 main.tbcTabs.SelectTab(main.tpgCreate_Preview)
-                Click(main.picCommand_3)
+                Ui.Click(main.picCommand_3)
                 explorer = Application.OpenForms.OfType(Of BootAnimationExplorer)().Last()
                 Assert.Equal(3, explorer.trvRoot.Nodes.Cast(Of TreeNode)().First(Function(node) node.Text = "part0").Nodes.Count)
                 explorer.Close()
@@ -237,7 +229,7 @@ Public Class CommandTests
                 main.chbWaitForDevice.Checked = True
                 main.btnFlash.PerformClick()
                 Assert.True(Ui.WaitFor(Function() main.txtOutput.Text.EndsWith("Waiting for device...")))
-                Click(main.picCommand_1)
+                Ui.Click(main.picCommand_1)
                 Assert.True(Ui.WaitFor(Function() Not main.wrkFlashToPhone.IsAlive AndAlso main.tbcTabs.Enabled))
                 Assert.EndsWith("Ending services...", main.txtOutput.Text)
                 Assert.False(Factory.quitWait)
@@ -247,7 +239,7 @@ Public Class CommandTests
                 main.chbWaitForDevice_P.Checked = True
                 main.btnGetAnimation.PerformClick()
                 Assert.True(Ui.WaitFor(Function() main.txtGetOutput.Text.EndsWith("Waiting for device...")))
-                Click(main.picCommand_1)
+                Ui.Click(main.picCommand_1)
                 Assert.True(Ui.WaitFor(Function() Not main.wrkGetAnimation.IsAlive AndAlso main.tbcTabs.Enabled))
                 Assert.EndsWith("Ending services...", main.txtGetOutput.Text)
                 Assert.False(main.picCommand_1.Enabled)
@@ -269,11 +261,11 @@ Public Class CommandTests
 
                 Dim animationCopy As String = Path.Combine(TestData.NewFolder(), "phone.zip")
                 Ui.Choose(animationCopy)
-                Click(main.picCommand_2)
+                Ui.Click(main.picCommand_2)
                 Assert.Equal(File.ReadAllBytes(zipPath), File.ReadAllBytes(animationCopy))
                 Dim soundCopy As String = Path.Combine(TestData.NewFolder(), "phone.mp3")
                 Ui.Choose(soundCopy)
-                Click(main.picCommand_3)
+                Ui.Click(main.picCommand_3)
                 Assert.Equal("phone sound", File.ReadAllText(soundCopy))
             End Sub)
     End Sub

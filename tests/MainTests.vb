@@ -14,10 +14,10 @@ Public Class MainTests
                 main.tbcTabs.SelectTab(main.tpgMain)
                 main.btnViewFavorites.PerformClick()
                 Assert.Same(main.tpgFavorites, main.tbcTabs.SelectedTab)
-                main.picMain.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.picMain, {EventArgs.Empty})
+                Ui.Click(main.picMain)
                 Assert.Same(main.tpgMain, main.tbcTabs.SelectedTab)
 
-                main.picMenu.GetType().GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(main.picMenu, {EventArgs.Empty})
+                Ui.Click(main.picMenu)
                 Assert.True(main.cmsMenu.Visible)
                 main.cmsMenu.Close()
 

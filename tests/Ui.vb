@@ -86,6 +86,14 @@ Public Module Ui
     End Function
 
     ''' <summary>
+    ''' Clicks the control as the user does, through its Click handlers.
+    ''' </summary>
+    Public Sub Click(ByVal control As Control)
+        Assert.True(control.Enabled)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(control, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
     ''' Answers the next file or folder dialog with this path and OK.
     ''' </summary>
     Public Sub Choose(ByVal path As String)
