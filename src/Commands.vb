@@ -67,9 +67,7 @@ Public Class CommandFunctions
         ''' Explore the boot animation.
         ''' </summary>
         Public Overrides Sub Command3()
-            If Factory.UnzipAnimation(FileName) = False Then Exit Sub
-            Dim explorer As New BootAnimationExplorer
-            explorer.Show()
+            Factory.ExploreAnimation(FileName)
         End Sub
     End Class
 

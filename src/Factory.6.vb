@@ -482,11 +482,18 @@ Partial Public Class Factory
         End With
 
         If ofd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-            ' The explorer opens only when the archive unpacked successfully.
-            If UnzipAnimation(ofd.FileName) = False Then Exit Sub
-            Dim explorer As New BootAnimationExplorer
-            explorer.Show()
+            ExploreAnimation(ofd.FileName)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Unpacks the boot animation and shows it in a BootAnimationExplorer.
+    ''' </summary>
+    Public Sub ExploreAnimation(ByVal fileName As String)
+        ' The explorer opens only when the archive unpacked successfully.
+        If UnzipAnimation(fileName) = False Then Exit Sub
+        Dim explorer As New BootAnimationExplorer
+        explorer.Show()
     End Sub
 
     Private Sub tpgPreview_Enter()
